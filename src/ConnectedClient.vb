@@ -1,0 +1,52 @@
+Imports System.Net.Sockets
+Imports System.IO
+Public Class ConnectedClient
+	Dim cli As TcpClient
+	Dim uniqueid As String
+	Public Property name As Object
+        Get
+            Return uniqueid
+        End Get
+        Set(ByVal value As Object)
+            uniqueid = value
+        End Set
+    End Property
+	Public Sub New(ByVal client As TcpClient)
+		Dim g As New Random
+		Dim strPW As String = String.Empty
+		For i As Integer = 0 To 7
+			' Next's upper bound is exclusive, so each of the eight characters is A to X.
+			strPW &= Chr(g.Next(65, 89))
+		Next i
+		' Drops the port after the last colon, keeping only the address.
+		name = client.Client.RemoteEndPoint.ToString.Remove(client.Client.RemoteEndPoint.ToString.LastIndexOf(":")) & " - " & strPW
+	cli = client
+	' Zero-byte read only waits for incoming data; the callback does the actual line read.
+	cli.GetStream.BeginRead(New Byte(){0}, 0, 0, AddressOf read, Nothing)
+	End Sub
+Public Event gotmessage(ByVal message As String, ByVal client As ConnectedClient)
+Public Event disconnected(ByVal client As ConnectedClient)
+	Public Sub read(ByVal ar As IAsyncResult)
+		Try
+			Dim sr As New StreamReader(cli.GetStream)
+			Dim dataIN As String = sr.ReadLine
+			RaiseEvent gotmessage(dataIN, Me)
+			cli.GetStream.BeginRead(New Byte(){0}, 0, 0, AddressOf read, Nothing)
+		Catch ex As Exception
+			Try
+				Dim sr As New StreamReader(cli.GetStream)
+				Dim dataIN As String = sr.ReadLine
+				RaiseEvent gotmessage(dataIN, Me)
+				cli.GetStream.BeginRead(New Byte(){0}, 0, 0, AddressOf read, Nothing)
+			Catch
+				' Raised only after the retry read also fails.
+				RaiseEvent disconnected(Me)
+			End Try
+		End Try
+	End Sub
+public sub senddata(message as string)
+	Dim sw As New StreamWriter(cli.GetStream)
+	sw.WriteLine(message)
+	sw.Flush
+End Sub
+End Class
