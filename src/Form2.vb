@@ -24,31 +24,31 @@ Public Class Form2
         NO_LOK2.Text = ReadIni(INIFile, "LOG", "LOGLOKET2", "")
         NO_LOK3.Text = ReadIni(INIFile, "LOG", "LOGLOKET3", "")
 
-        L_LOKET1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\IMAGE\Log_loket.png")
+        L_LOKET1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/IMAGE/Log_loket.png")
         L_LOKET1.BackgroundImageLayout = ImageLayout.Stretch
 
-        L_LOKET2.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\IMAGE\Log_loket.png")
+        L_LOKET2.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/IMAGE/Log_loket.png")
         L_LOKET2.BackgroundImageLayout = ImageLayout.Stretch
 
-        L_LOKET3.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\IMAGE\Log_loket.png")
+        L_LOKET3.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/IMAGE/Log_loket.png")
         L_LOKET3.BackgroundImageLayout = ImageLayout.Stretch
 
-        NO_LOK1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\IMAGE\Log_no_loket.png")
+        NO_LOK1.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/IMAGE/Log_no_loket.png")
         NO_LOK1.BackgroundImageLayout = ImageLayout.Stretch
 
-        NO_LOK2.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\IMAGE\Log_no_loket.png")
+        NO_LOK2.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/IMAGE/Log_no_loket.png")
         NO_LOK2.BackgroundImageLayout = ImageLayout.Stretch
 
-        NO_LOK3.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\IMAGE\Log_no_loket.png")
+        NO_LOK3.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/IMAGE/Log_no_loket.png")
         NO_LOK3.BackgroundImageLayout = ImageLayout.Stretch
 
 
-        L_KANTOR.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\IMAGE\Header_background.png")
+        L_KANTOR.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/IMAGE/Header_background.png")
         L_KANTOR.BackgroundImageLayout = ImageLayout.Stretch
 
 
 
-        Me.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "\IMAGE\Background_form.jpg")
+        Me.BackgroundImage = Image.FromFile(My.Application.Info.DirectoryPath & "/IMAGE/Background_form.jpg")
         Me.BackgroundImageLayout = ImageLayout.Stretch
 
     End Sub
