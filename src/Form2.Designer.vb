@@ -242,6 +242,7 @@ Partial Class Form2
         Me.Controls.Add(Me.L_CALL)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Margin = New System.Windows.Forms.Padding(4, 5, 4, 5)
+        Me.ShowInTaskbar = False
         Me.Name = "Form2"
         Me.Text = "Form2"
         CType(Me.wmp, System.ComponentModel.ISupportInitialize).EndInit()
