@@ -3,6 +3,8 @@ Imports System.IO
 Public Class ConnectedClient
 	Dim cli As TcpClient
 	Dim uniqueid As String
+	' One reader for the client's life, so that lines it has buffered are not lost.
+	Dim sr As StreamReader
 	Public Property name As Object
         Get
             Return uniqueid
@@ -21,6 +23,7 @@ Public Class ConnectedClient
 		' Drops the port after the last colon, keeping only the address.
 		name = client.Client.RemoteEndPoint.ToString.Remove(client.Client.RemoteEndPoint.ToString.LastIndexOf(":")) & " - " & strPW
 	cli = client
+	sr = New StreamReader(cli.GetStream)
 	' Zero-byte read only waits for incoming data; the callback does the actual line read.
 	cli.GetStream.BeginRead(New Byte(){0}, 0, 0, AddressOf read, Nothing)
 	End Sub
@@ -28,18 +31,21 @@ Public Event gotmessage(ByVal message As String, ByVal client As ConnectedClient
 Public Event disconnected(ByVal client As ConnectedClient)
 	Public Sub read(ByVal ar As IAsyncResult)
 		Try
-			Dim sr As New StreamReader(cli.GetStream)
 			Dim dataIN As String = sr.ReadLine
+			' Nothing: the client has closed its connection, so reading stops.
+			If dataIN Is Nothing Then RaiseEvent disconnected(Me) : Exit Sub
 			RaiseEvent gotmessage(dataIN, Me)
+			' A line already in the reader's buffer is read before waiting for more data.
+			If sr.Peek >= 0 Then read(Nothing) : Exit Sub
 			cli.GetStream.BeginRead(New Byte(){0}, 0, 0, AddressOf read, Nothing)
 		Catch ex As Exception
 			Try
-				Dim sr As New StreamReader(cli.GetStream)
 				Dim dataIN As String = sr.ReadLine
+				If dataIN Is Nothing Then RaiseEvent disconnected(Me) : Exit Sub
 				RaiseEvent gotmessage(dataIN, Me)
 				cli.GetStream.BeginRead(New Byte(){0}, 0, 0, AddressOf read, Nothing)
 			Catch
-				' Raised only after the retry read also fails.
+				' Raised when the retry read also fails.
 				RaiseEvent disconnected(Me)
 			End Try
 		End Try

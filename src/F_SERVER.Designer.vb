@@ -22,16 +22,27 @@ Partial Class F_SERVER
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.LB_CLIENT = New System.Windows.Forms.ListBox()
         Me.SuspendLayout()
+        '
+        'LB_CLIENT
+        '
+        Me.LB_CLIENT.FormattingEnabled = True
+        Me.LB_CLIENT.Location = New System.Drawing.Point(12, 12)
+        Me.LB_CLIENT.Name = "LB_CLIENT"
+        Me.LB_CLIENT.Size = New System.Drawing.Size(360, 277)
+        Me.LB_CLIENT.TabIndex = 0
         '
         'F_SERVER
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(384, 361)
+        Me.Controls.Add(Me.LB_CLIENT)
         Me.Name = "F_SERVER"
         Me.Text = "MINI ANTRIAN - SERVER"
         Me.ResumeLayout(False)
 
     End Sub
+    Friend WithEvents LB_CLIENT As System.Windows.Forms.ListBox
 End Class

@@ -1,23 +1,40 @@
 Imports System.IO
 Imports System.Threading
 
-' Runs each test on a thread of its own, so that it gets new My.Forms default instances, and
-' pumps that thread's window messages while it waits.
+' Runs the tests on one UI thread and pumps its window messages while they wait.
 Module Harness
     Friend ReadOnly Folder As String = MINI_ANTRIAN.My.MyProject.Application.Info.DirectoryPath
 
+    ' Mono's Windows Forms serves one UI thread well, so every test runs on the same one, with
+    ' new My.Forms default instances.
+    Private ReadOnly tests As New Concurrent.BlockingCollection(Of Action)
+
     Friend Sub OnUiThread(ByVal test As Action)
+        Static ui As Thread
+        If ui Is Nothing Then
+            ui = New Thread(Sub()
+                                For Each queued In tests.GetConsumingEnumerable
+                                    queued()
+                                Next
+                            End Sub)
+            ui.IsBackground = True
+            ui.SetApartmentState(ApartmentState.STA)
+            ui.Start()
+        End If
         Dim failure As Exception = Nothing
-        Dim ui As New Thread(Sub()
-                                 Try
-                                     test()
-                                 Catch ex As Exception
-                                     failure = ex
-                                 End Try
-                             End Sub)
-        ui.SetApartmentState(ApartmentState.STA)
-        ui.Start()
-        ui.Join()
+        Using done As New ManualResetEventSlim
+            tests.Add(Sub()
+                          Try
+                              MINI_ANTRIAN.My.MyProject.Forms.F_SERVER = Nothing
+                              MINI_ANTRIAN.My.MyProject.Forms.Form2 = Nothing
+                              test()
+                          Catch ex As Exception
+                              failure = ex
+                          End Try
+                          done.Set()
+                      End Sub)
+            done.Wait()
+        End Using
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 

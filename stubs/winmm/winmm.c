@@ -55,7 +55,7 @@ int64_t sndPlaySoundA(const char *name, int64_t flags)
     __atomic_add_fetch(&playing, 1, __ATOMIC_SEQ_CST);
     wait.tv_sec = (time_t)seconds;
     wait.tv_nsec = (long)((seconds - wait.tv_sec) * 1e9);
-    nanosleep(&wait, NULL);
+    while (nanosleep(&wait, &wait) != 0) /* Mono's signals cut the wait short */;
     __atomic_sub_fetch(&playing, 1, __ATOMIC_SEQ_CST);
     return 1;
 }
