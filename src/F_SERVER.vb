@@ -18,6 +18,14 @@ Public Class F_SERVER
         listener.BeginAcceptTcpClient(AddressOf terima_client, Nothing)
     End Sub
 
+    ' A visitor takes the next number, shown padded to three digits as the display shows it.
+    Private Sub B_AMBIL_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_AMBIL.Click
+        Dim nomor As Integer = ReadIni(INIFile, "ANTRIAN", "NOMOR", 0) + 1
+        writeIni(INIFile, "ANTRIAN", "NOMOR", nomor)
+        F_terimakasih.L_no.Text = nomor.ToString.PadLeft(3, "0")
+        F_terimakasih.Show()
+    End Sub
+
     Private Sub terima_client(ByVal ar As IAsyncResult)
         Dim client As New ConnectedClient(listener.EndAcceptTcpClient(ar))
         AddHandler client.gotmessage, AddressOf client_gotmessage
