@@ -9,7 +9,8 @@ Public Class Form2
     Dim modesettinglayar As String = ReadIni(INIFile, "LAYAR", "MODERESOLUSILAYAR", "").ToUpper
     Friend no_loket_dipanggil As String
     Dim cek_tampil_video As String = ReadIni(INIFile, "VIDEO", "TAMPIL", "")
-    Dim cek_volume_video As Integer = ReadIni(INIFile, "VIDEO", "VOLUME", "")
+    ' With no VOLUME key the video plays at 50 on the player's scale.
+    Dim cek_volume_video As Integer = ReadIni(INIFile, "VIDEO", "VOLUME", 25)
     Dim video_replay As String = ReadIni(INIFile, "VIDEO", "REPLAY", "")
     Dim tampil_display_loket2 As String = ReadIni(INIFile, "TAMPILKANDISPLAYLOKET", "LOKET2", "")
     Dim tampil_display_loket3 As String = ReadIni(INIFile, "TAMPILKANDISPLAYLOKET", "LOKET3", "")

@@ -28,6 +28,14 @@ Public Class Form2Tests
                        server.mutevideo = "0"
                        Assert.True(WaitFor(Function() Not board.wmp.settings.mute And Not board.L_CALL.Visible))
                        board.Close()
+
+                       ' Without a VOLUME key the board still opens.
+                       Dim settings As String = IO.Path.Combine(Folder, "SETTING.INI")
+                       IO.File.WriteAllLines(settings, IO.File.ReadAllLines(settings).Where(Function(line) Not line.StartsWith("VOLUME=")))
+                       board = New Form2
+                       board.Show()
+                       Assert.Equal(50, board.wmp.settings.volume)
+                       board.Close()
                    End Sub)
     End Sub
 End Class
