@@ -2,7 +2,7 @@ Option Explicit On
 Option Strict On
 
 Module Sounds
-    Public Declare Function sndPlaySound Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal lpszSoundName As String, ByVal uFlags As Long) As Long
+    Public Declare Function sndPlaySound Lib "winmm.dll" Alias "sndPlaySoundA" (ByVal lpszSoundName As String, ByVal uFlags As Integer) As Integer
 
     ''' <summary>
     ''' These flags are combined with Or and passed as uFlags.

@@ -1,5 +1,5 @@
 /* Stand-in for the sound device behind Windows' winmm, built as libwinmm.so: sndPlaySoundA as
-   Sounds declares it, flags and result 64-bit as its Long. It plays nothing aloud: for a WAV file
+   Windows has it, flags and result 32-bit. It plays nothing aloud: for a WAV file
    that exists it writes one line naming the file to standard error and returns 1 after the
    sound's length, as a play without SND_ASYNC does; for a missing file it returns 0, and with
    SND_NOSTOP while another sound plays it returns 0 at once. */
@@ -33,7 +33,7 @@ static double wav_seconds(FILE *f)
     return -1;
 }
 
-int64_t sndPlaySoundA(const char *name, int64_t flags)
+int sndPlaySoundA(const char *name, unsigned int flags)
 {
     char *path = strdup(name), *c;
     FILE *f;
