@@ -290,13 +290,14 @@ Public Class Form2
 
         If versi_video = "ya" Then
             If cek_tampil_video = "1" Or UCase(cek_tampil_video) = "YA" Then
-                ' Any value other than "1" unmutes the video and resumes it.
+                ' Any value other than "1" unmutes the video and resumes it, once, after a call has
+                ' muted it.
                 If stts = "1" Then
                     wmp.settings.mute = True
                     wmp.Ctlcontrols.pause()
                     wmp.Hide()
                     L_CALL.Visible = True
-                Else
+                ElseIf wmp.settings.mute Then
                     L_CALL.Visible = False
                     wmp.Show()
                     wmp.settings.mute = False
