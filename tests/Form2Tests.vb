@@ -30,8 +30,7 @@ Public Class Form2Tests
                        board.Close()
 
                        ' Without a VOLUME key the board still opens.
-                       Dim settings As String = IO.Path.Combine(Folder, "SETTING.INI")
-                       IO.File.WriteAllLines(settings, IO.File.ReadAllLines(settings).Where(Function(line) Not line.StartsWith("VOLUME=")))
+                       IO.File.WriteAllLines(SettingsFile, IO.File.ReadAllLines(SettingsFile).Where(Function(line) Not line.StartsWith("VOLUME=")))
                        board = New Form2
                        board.Show()
                        Assert.Equal(50, board.wmp.settings.volume)

@@ -4,6 +4,7 @@ Imports System.Threading
 ' Runs the tests on one UI thread and pumps its window messages while they wait.
 Module Harness
     Friend ReadOnly Folder As String = MINI_ANTRIAN.My.MyProject.Application.Info.DirectoryPath
+    Friend ReadOnly SettingsFile As String = Path.Combine(Folder, "SETTING.INI")
 
     ' Mono's Windows Forms serves one UI thread well, so every test runs on the same one, with
     ' new My.Forms default instances.
@@ -52,7 +53,7 @@ Module Harness
     ' Writes SETTING.INI beside the program: one board with counter 1 alone, a call of A 7 at
     ' counter 2, the video on and the given extra lines.
     Friend Sub WriteSettings(ByVal ParamArray extra() As String)
-        File.WriteAllLines(Path.Combine(Folder, "SETTING.INI"), New String() {
+        File.WriteAllLines(SettingsFile, New String() {
             "[LAYAR]", "MODERESOLUSILAYAR=MANUAL", "NOMORLAYAR=1", "PANJANG=1024", "LEBAR=600", "FONTSIZECALL=60",
             "[VIDEO]", "TAMPIL=1", "VOLUME=30", "REPLAY=1",
             "[TAMPILKANDISPLAYLOKET]", "LOKET2=0", "LOKET3=0",

@@ -2,8 +2,6 @@ Imports System.IO
 Imports System.Net.Sockets
 
 Public Class ServerTests
-    ReadOnly INIFile As String = Path.Combine(Folder, "SETTING.INI")
-
     ' Starts F_SERVER as the program does, listening on the given port, connects a counter that
     ' is listed while it is connected, runs the test with both and closes the counter.
     Private Sub WithCounter(ByVal port As Integer, ByVal test As Action(Of F_SERVER, TcpClient))
@@ -35,10 +33,10 @@ Public Class ServerTests
                                  Assert.Equal("B|8|1", answers.ReadLine)
                                  Assert.True(WaitFor(Function() server.mutevideo = "0"))
                                  Assert.Equal({"A|7|2", "B|8|1"}, server.log_no_call)
-                                 Assert.Equal("B 8 1", ReadIni(INIFile, "CURRENT", "JENISLAYANAN", "") & " " &
-                                              ReadIni(INIFile, "CURRENT", "NOMORANTRIAN", "") & " " & ReadIni(INIFile, "CURRENT", "LOKET", ""))
-                                 Assert.Equal("B 008", ReadIni(INIFile, "LOG", "LOGLOKET1", ""))
-                                 Assert.Equal("A 007", ReadIni(INIFile, "LOG", "LOGLOKET2", ""))
+                                 Assert.Equal("B 8 1", ReadIni(SettingsFile, "CURRENT", "JENISLAYANAN", "") & " " &
+                                              ReadIni(SettingsFile, "CURRENT", "NOMORANTRIAN", "") & " " & ReadIni(SettingsFile, "CURRENT", "LOKET", ""))
+                                 Assert.Equal("B 008", ReadIni(SettingsFile, "LOG", "LOGLOKET1", ""))
+                                 Assert.Equal("A 007", ReadIni(SettingsFile, "LOG", "LOGLOKET2", ""))
                              End Sub)
     End Sub
 
@@ -47,7 +45,7 @@ Public Class ServerTests
         WithCounter(18612, Sub(server, counter)
                                  Send(counter, "X|9" & vbCrLf)
                                  WaitFor(Function() False, 500)
-                                 Assert.Equal("A", ReadIni(INIFile, "CURRENT", "JENISLAYANAN", ""))
+                                 Assert.Equal("A", ReadIni(SettingsFile, "CURRENT", "JENISLAYANAN", ""))
                                  Assert.Empty(server.log_no_call)
 
                                  Send(counter, "A|1|1" & vbCrLf & "A|2|1" & vbCrLf & "A|3|3" & vbCrLf & "B|4|2" & vbCrLf)
@@ -56,8 +54,8 @@ Public Class ServerTests
                                      Assert.Equal(expected, answers.ReadLine)
                                  Next
                                  Assert.Equal({"A|2|1", "A|3|3", "B|4|2"}, server.log_no_call)
-                                 Assert.Equal("B 004", ReadIni(INIFile, "LOG", "LOGLOKET1", ""))
-                                 Assert.Equal("A 002", ReadIni(INIFile, "LOG", "LOGLOKET3", ""))
+                                 Assert.Equal("B 004", ReadIni(SettingsFile, "LOG", "LOGLOKET1", ""))
+                                 Assert.Equal("A 002", ReadIni(SettingsFile, "LOG", "LOGLOKET3", ""))
                              End Sub)
     End Sub
 End Class

@@ -1,5 +1,3 @@
-Imports System.IO
-
 Public Class TakeNumberTests
 
     <Fact>
@@ -16,7 +14,7 @@ Public Class TakeNumberTests
 
                        server.B_AMBIL.PerformClick()
                        Assert.Equal("002", MINI_ANTRIAN.My.MyProject.Forms.F_terimakasih.L_no.Text)
-                       Assert.Equal("2", ReadIni(Path.Combine(Folder, "SETTING.INI"), "ANTRIAN", "NOMOR", ""))
+                       Assert.Equal("2", ReadIni(SettingsFile, "ANTRIAN", "NOMOR", ""))
                    End Sub)
     End Sub
 End Class
