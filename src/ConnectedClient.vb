@@ -5,23 +5,23 @@ Public Class ConnectedClient
 	Dim uniqueid As String
 	' One reader for the client's life, so that lines it has buffered are not lost.
 	Dim sr As StreamReader
-	Public Property name As Object
+	Public Property name As String
         Get
             Return uniqueid
         End Get
-        Set(ByVal value As Object)
+        Set(ByVal value As String)
             uniqueid = value
         End Set
     End Property
 	Public Sub New(ByVal client As TcpClient)
-		Dim g As New Random
-		Dim strPW As String = String.Empty
+		Dim generator As New Random
+		Dim strID As String = String.Empty
 		For i As Integer = 0 To 7
 			' Next's upper bound is exclusive, so each of the eight characters is A to X.
-			strPW &= Chr(g.Next(65, 89))
+			strID &= Chr(generator.Next(65, 89))
 		Next i
 		' Drops the port after the last colon, keeping only the address.
-		name = client.Client.RemoteEndPoint.ToString.Remove(client.Client.RemoteEndPoint.ToString.LastIndexOf(":")) & " - " & strPW
+		name = client.Client.RemoteEndPoint.ToString.Remove(client.Client.RemoteEndPoint.ToString.LastIndexOf(":")) & " - " & strID
 	cli = client
 	sr = New StreamReader(cli.GetStream)
 	' Zero-byte read only waits for incoming data; the callback does the actual line read.
