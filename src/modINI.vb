@@ -25,10 +25,9 @@ Module modINI
 
     'Menulis parameter baru pada file INI
     Public Sub writeIni(ByVal iniFileName As String, ByVal Section As String, ByVal ParamName As String, ByVal ParamVal As String)
-        Dim ret As Integer
         ' The result is ignored, so a failed write goes unnoticed. By the Win32 rules, a Nothing
         ' ParamName removes the whole section and a Nothing ParamVal removes the key.
-        ret = WritePrivateProfileString(Section, ParamName, ParamVal, iniFileName)
+        WritePrivateProfileString(Section, ParamName, ParamVal, iniFileName)
 
     End Sub
 
