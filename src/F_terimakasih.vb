@@ -1,6 +1,6 @@
 Public Class F_terimakasih
     Dim INIFile As String = My.Application.Info.DirectoryPath & "\SETTING.INI"
-    Dim A As Integer = 0
+    Dim detik As Integer = 0
 
     Private Sub F_terimakasih_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Screen.AllScreens(0) is the first screen in the list; Left is computed from its width
@@ -24,9 +24,9 @@ Public Class F_terimakasih
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        A += 1
+        detik += 1
         ' Interval is 1000 ms, so this closes after about three seconds.
-        If A = 3 Then
+        If detik = 3 Then
             Timer1.Enabled = False
             Me.Close()
         End If
