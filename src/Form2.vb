@@ -1,5 +1,3 @@
-Imports System
-Imports System.IO
 Public Class Form2
     ''' <summary>
     ''' These fields are read once when the form is created, so later edits to SETTING.INI need a
@@ -17,7 +15,7 @@ Public Class Form2
 
     Dim Media As New List(Of String)
     Dim versi_video As String = "ya"
-    Dim lok_display As Integer = ReadIni(INIFile, "LAYAR", "NOMORLAYAR", 1) 'loket 1
+    Dim lok_display As Integer = ReadIni(INIFile, "LAYAR", "NOMORLAYAR", 1) 'layar 1
     Private Sub Form2_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         config_display()
         L_CALL.Text = ReadIni(INIFile, "ANTRIAN", "CURRENT", "")
@@ -56,7 +54,7 @@ Public Class Form2
     Sub config_display()
         ' The automatic size is taken from the second screen whenever more than one is attached,
         ' regardless of NOMORLAYAR.
-        Dim nomorlayardisplay As Object = IIf(Screen.AllScreens.Length = 1, 0, 1)
+        Dim nomorlayardisplay As Integer = If(Screen.AllScreens.Length = 1, 0, 1)
 
         Dim panjanglayar, lebarlayar As Double
         Dim margin As Double = 10
@@ -247,7 +245,7 @@ Public Class Form2
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
 
         ' The number is padded to three digits, so type A with number 7 shows as "A 007".
-        L_CALL.Text = ReadIni(INIFile, "CURRENT", "JENISLAYANAN", "") & " " & (ReadIni(INIFile, "CURRENT", "NOMORANTRIAN", "").ToString.PadLeft(3, "0"))
+        L_CALL.Text = ReadIni(INIFile, "CURRENT", "JENISLAYANAN", "") & " " & ReadIni(INIFile, "CURRENT", "NOMORANTRIAN", "").PadLeft(3, "0")
         L_LOG_LOKET.Text = "Loket "
         ' The mute flag is polled on every tick, at the timer's default 100 ms, and "1" swaps the
         ' video for L_CALL.
@@ -267,17 +265,16 @@ Public Class Form2
                     pisah_data = Split(F_SERVER.log_no_call(jumlahlogantrian - i), "|")
                     ' Controls are looked up by name, so NO_LOK1..3 and L_LOKET1..3 must keep
                     ' these names.
-                    Me.Controls("NO_LOK" & i).Text = pisah_data(0) & " " & pisah_data(1).ToString.PadLeft(3, "0")
+                    Me.Controls("NO_LOK" & i).Text = pisah_data(0) & " " & pisah_data(1).PadLeft(3, "0")
                     Me.Controls("L_LOKET" & i).Text = "LOKET " & pisah_data(2)
                 Next
-            Else
             End If
         End If
     End Sub
 
     Private Sub Timer2_Tick(sender As System.Object, e As System.EventArgs) Handles Timer2.Tick
 
-        If L_RUNNING_TEXT.Left > 0 - L_RUNNING_TEXT.Width Then
+        If L_RUNNING_TEXT.Left > -L_RUNNING_TEXT.Width Then
             ' The text moves 2 px per tick and wraps back to the right edge once it has fully left
             ' the screen.
             L_RUNNING_TEXT.Left = L_RUNNING_TEXT.Left - 2
